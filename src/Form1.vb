@@ -20,7 +20,7 @@ Public Class Form1
     Dim Height_Margin As Integer = 63
     Dim ZoomX As Single = 1.1
     Dim ZoomXOut As Single = 0.9
-    Dim MyPicture_Path As String = My.Computer.FileSystem.SpecialDirectories.MyPictures & "\" & "WebcamVisualizer" & "\"
+    Dim MyPicture_Path As String = My.Computer.FileSystem.SpecialDirectories.MyPictures & System.IO.Path.DirectorySeparatorChar & "WebcamVisualizer" & System.IO.Path.DirectorySeparatorChar
     Dim penCol As Color = Color.Red
     Dim startX As Integer, startY As Integer, endX As Integer, endY As Integer
     Dim bMouseDwn As Boolean

@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports AForge.Video.DirectShow
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -16,20 +15,26 @@ Module Camera
     End Function
 
     ''' <summary>
-    ''' The device dialog is modal, so a timer presses its OK or Cancel button once it is open.
+    ''' Runs click, which opens a modal window (a dialog or a message box), and hands that
+    ''' window to answer from a timer, since click returns only once the window is closed.
     ''' </summary>
-    Sub ClickStart(form As Form1, pressOk As Boolean)
+    Sub Answer(click As Action, answer As Action(Of Form))
         Using timer As New Timer With {.Interval = 100}
             AddHandler timer.Tick,
                 Sub()
-                    Dim dialog = Application.OpenForms.OfType(Of VideoCaptureDeviceForm)().FirstOrDefault()
-                    If dialog Is Nothing Then Return
+                    Dim window = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(openForm) openForm.Modal)
+                    If window Is Nothing Then Return
                     timer.Stop()
-                    If pressOk Then dialog.AcceptButton.PerformClick() Else dialog.CancelButton.PerformClick()
+                    answer(window)
                 End Sub
             timer.Start()
-            form.StartToolStripMenuItem.PerformClick()
+            click()
         End Using
+    End Sub
+
+    Sub ClickStart(form As Form1, pressOk As Boolean)
+        Answer(AddressOf form.StartToolStripMenuItem.PerformClick,
+               Sub(dialog) If pressOk Then dialog.AcceptButton.PerformClick() Else dialog.CancelButton.PerformClick())
     End Sub
 
     Function WaitFor(condition As Func(Of Boolean), Optional seconds As Double = 10) As Boolean
