@@ -15,6 +15,20 @@ Module Camera
     End Function
 
     ''' <summary>
+    ''' A Form1 whose Start was answered with OK (a 640x480 capture) and that shows a frame.
+    ''' </summary>
+    Function StartedForm() As Form1
+        Dim form = NewForm()
+        ClickStart(form, pressOk:=True)
+        Assert.True(WaitFor(Function() form.BackgroundImage IsNot Nothing))
+        Return form
+    End Function
+
+    Function PrivateField(owner As Object, name As String) As Object
+        Return owner.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
+    End Function
+
+    ''' <summary>
     ''' Runs click, which opens a modal window (a dialog or a message box), and hands that
     ''' window to answer from a timer, since click returns only once the window is closed.
     ''' </summary>

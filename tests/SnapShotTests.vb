@@ -4,9 +4,7 @@ Public Class SnapShotTests
     <Fact>
     Public Sub SnapShotSavesTheCameraPictureInThePicturesFolder()
         Dim folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyPictures), "WebcamVisualizer")
-        Dim form = NewForm()
-        ClickStart(form, pressOk:=True)
-        Assert.True(WaitFor(Function() form.BackgroundImage IsNot Nothing))
+        Dim form = StartedForm()
         Dim before = If(Directory.Exists(folder), Directory.GetFiles(folder), {})
 
         Answer(AddressOf form.SnapShortToolStripMenuItem.PerformClick, Sub(message) message.Close())
