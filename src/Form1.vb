@@ -57,6 +57,12 @@ Public Class Form1
     ''' the frames in between only advance the counter.
     ''' </summary>
     Private Sub cutured(sender As Object, eventArgs As NewFrameEventArgs)
+        ' The camera raises this on its own thread. Invoke runs it on the window's thread and
+        ' waits, so the frame stays valid and the fields and the picture are used there alone.
+        If Me.InvokeRequired Then
+            Me.Invoke(New NewFrameEventHandler(AddressOf cutured), sender, eventArgs)
+            Return
+        End If
         If TD Mod 3 = 0 Then
             ' AForge reuses the frame bitmap after this handler returns, so a copy is taken before
             ' any other work.

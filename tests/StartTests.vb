@@ -2,6 +2,8 @@ Public Class StartTests
     <Fact>
     Public Sub OkStartsTheCameraAtTheWindowsPictureSize()
         Dim form = NewForm()
+        Dim pictureSetOn As Threading.Thread = Nothing
+        AddHandler form.BackgroundImageChanged, Sub() pictureSetOn = Threading.Thread.CurrentThread
         ClickStart(form, pressOk:=True)
 
         ' A 640x480 capture gives a 704x528 picture, plus 16 and 63 for the border and menu.
@@ -14,6 +16,8 @@ Public Class StartTests
         Next
         Assert.True(WaitFor(Function() form.BackgroundImage IsNot Nothing))
         Assert.Equal(New Size(704, 528), form.BackgroundImage.Size)
+        ' The camera's frames reach the picture on the window's own thread.
+        Assert.Same(Threading.Thread.CurrentThread, pictureSetOn)
     End Sub
 
     <Fact>
