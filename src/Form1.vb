@@ -178,10 +178,10 @@ Public Class Form1
             FocusToolStripMenuItem2.Visible = True
             ScreenSizeToolStripMenuItem.Visible = True
             SnapShortToolStripMenuItem.Visible = True
-            ' The defaults are taken from the outer window size after the start-up resize. The
-            ' Default, x2, x4 and x6 sizes all start from these values.
-            Form_Height_Default = Int(Me.Size.Height - 20)
-            Form_Width_Default = Me.Size.Width
+            ' The defaults are the picture size set above. The Default, x2, x4 and x6 sizes all
+            ' start from these values.
+            Form_Height_Default = Form_Height
+            Form_Width_Default = Form_Width
 
         End If
     End Sub

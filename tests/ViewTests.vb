@@ -19,16 +19,16 @@ Public Class ViewTests
     End Sub
 
     ''' <summary>
-    ''' Start stores 720 by 571 (the window less 20 in height); each size scales those values
-    ''' and adds the margins of 16 and 63.
+    ''' Start stores the 704x528 picture size; each size scales those values and adds the
+    ''' margins of 16 and 63, so Default gives the window of the start again.
     ''' </summary>
     <Fact>
     Public Sub ScreenSizesScaleTheValuesStoredAtStart()
         Dim form = StartedForm()
-        Dim sizes = {(form.X2ToolStripMenuItem, New Size(792 + 16, 628 + 63)),
-                     (form.X4ToolStripMenuItem, New Size(864 + 16, 685 + 63)),
-                     (form.X6ToolStripMenuItem, New Size(936 + 16, 742 + 63)),
-                     (form.DefaultToolStripMenuItem, New Size(720 + 16, 571 + 63))}
+        Dim sizes = {(form.X2ToolStripMenuItem, New Size(774 + 16, 580 + 63)),
+                     (form.X4ToolStripMenuItem, New Size(844 + 16, 633 + 63)),
+                     (form.X6ToolStripMenuItem, New Size(915 + 16, 686 + 63)),
+                     (form.DefaultToolStripMenuItem, New Size(704 + 16, 528 + 63))}
 
         For Each choice In sizes
             For Each time In {1, 2}
