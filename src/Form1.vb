@@ -223,9 +223,9 @@ Public Class Form1
             camera.SetCameraProperty(CameraControlProperty.Zoom, ZoomRange, CameraControlFlags.Manual)
             camera.SetCameraProperty(CameraControlProperty.Iris, 0, CameraControlFlags.Manual)
             AddHandler camera.NewFrame, AddressOf cutured
-            Form_Height = videoDevice.CaptureSize.Height + 63
-            Form_Width = videoDevice.CaptureSize.Width + 16
-            Me.Size = New Size(Form_Width, Form_Height)
+            Form_Height = videoDevice.CaptureSize.Height
+            Form_Width = videoDevice.CaptureSize.Width
+            Me.Size = New Size(Form_Width + Width_Margin, Form_Height + Height_Margin)
 
             Me.CenterToScreen()
             Check_Date()
