@@ -106,7 +106,7 @@ Public Class Form1
         ' Pen strokes live in PictureBox2's image, not in BackgroundImage, so only the camera
         ' picture is saved.
         Dim MyScreen As Image = Me.BackgroundImage 'Contain All Frame
-        MyScreen.Save(MyImage_File)
+        MyScreen.Save(MyImage_File, Imaging.ImageFormat.Jpeg)
     End Sub
     Private Sub PicBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseDown
         bMouseDwn = True
