@@ -15,7 +15,7 @@ Public Class Form1
     ''' with Int.
     ''' </summary>
     Dim DMY_Expire As String = DateTime.Now.ToString("yyyy")
-    Dim TD As Integer = 0
+    Dim Frame_Count As Integer = 0
     Dim Width_Margin As Integer = 16
     Dim Height_Margin As Integer = 63
     Dim ZoomX As Single = 1.1
@@ -53,17 +53,17 @@ Public Class Form1
         End
     End Sub
     ''' <summary>
-    ''' Only every third frame is shown. TD starts at 0, so frames 1, 4, 7 and so on are drawn, and
-    ''' the frames in between only advance the counter.
+    ''' Only every third frame is shown. Frame_Count starts at 0, so frames 1, 4, 7 and so on are
+    ''' drawn, and the frames in between only advance the counter.
     ''' </summary>
-    Private Sub cutured(sender As Object, eventArgs As NewFrameEventArgs)
+    Private Sub Camera_NewFrame(sender As Object, eventArgs As NewFrameEventArgs)
         ' The camera raises this on its own thread. Invoke runs it on the window's thread and
         ' waits, so the frame stays valid and the fields and the picture are used there alone.
         If Me.InvokeRequired Then
-            Me.Invoke(New NewFrameEventHandler(AddressOf cutured), sender, eventArgs)
+            Me.Invoke(New NewFrameEventHandler(AddressOf Camera_NewFrame), sender, eventArgs)
             Return
         End If
-        If TD Mod 3 = 0 Then
+        If Frame_Count Mod 3 = 0 Then
             ' AForge reuses the frame bitmap after this handler returns, so a copy is taken before
             ' any other work.
             bmp = New Bitmap(CType(eventArgs.Frame.Clone(), Bitmap))
@@ -77,9 +77,9 @@ Public Class Form1
             Me.BackgroundImageLayout = ImageLayout.Stretch
             bmp = Nothing
             System.GC.Collect()
-            TD = 0
+            Frame_Count = 0
         End If
-        TD += 1
+        Frame_Count += 1
 
     End Sub
     ''' <summary>
@@ -159,7 +159,7 @@ Public Class Form1
             'Set Focuse and Zoom
             camera.SetCameraProperty(CameraControlProperty.Focus, FocusRange, CameraControlFlags.Manual)
             camera.SetCameraProperty(CameraControlProperty.Zoom, ZoomRange, CameraControlFlags.Manual)
-            AddHandler camera.NewFrame, AddressOf cutured
+            AddHandler camera.NewFrame, AddressOf Camera_NewFrame
             ' The window starts at 110% of the capture size. For example, a 640x480 capture gives
             ' 704x528, with Int dropping any fraction.
             Form_Height = Int(videoDevice.CaptureSize.Height * ZoomX)
@@ -222,7 +222,7 @@ Public Class Form1
             camera.SetCameraProperty(CameraControlProperty.Focus, FocusRange, CameraControlFlags.None)
             camera.SetCameraProperty(CameraControlProperty.Zoom, ZoomRange, CameraControlFlags.Manual)
             camera.SetCameraProperty(CameraControlProperty.Iris, 0, CameraControlFlags.Manual)
-            AddHandler camera.NewFrame, AddressOf cutured
+            AddHandler camera.NewFrame, AddressOf Camera_NewFrame
             Form_Height = videoDevice.CaptureSize.Height
             Form_Width = videoDevice.CaptureSize.Width
             Me.Size = New Size(Form_Width + Width_Margin, Form_Height + Height_Margin)
