@@ -9,7 +9,7 @@ Public Class Form1
     Dim Form_Width As Integer = 600
     Dim Form_Height_Default As Integer = 600
     Dim Form_Width_Default As Integer = 800
-    Dim Rotage_Frame As Integer = 0
+    Dim Rotate_Frame As Integer = 0
     ''' <summary>
     ''' This holds the four-digit year, read once when the form is created. Check_Date parses it
     ''' with Int.
@@ -39,12 +39,12 @@ Public Class Form1
         End If
 
     End Sub
-    Private Sub Rotage_Bitmap()
-        If Rotage_Frame = 90 Then
+    Private Sub Rotate_Bitmap()
+        If Rotate_Frame = 90 Then
             bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
-        ElseIf Rotage_Frame = 180 Then
+        ElseIf Rotate_Frame = 180 Then
             bmp.RotateFlip(RotateFlipType.Rotate180FlipNone)
-        ElseIf Rotage_Frame = 270 Then
+        ElseIf Rotate_Frame = 270 Then
             bmp.RotateFlip(RotateFlipType.Rotate270FlipNone)
         End If
 
@@ -70,7 +70,7 @@ Public Class Form1
             ' The frame is scaled before it is rotated. A 90 or 270 turn then gives a Form_Height
             ' x Form_Width image, which matches the swapped window that Resize_Form builds.
             bmp = New Bitmap(bmp, New Size(Form_Width, Form_Height))
-            If Not Rotage_Frame = 0 Then Rotage_Bitmap()
+            If Not Rotate_Frame = 0 Then Rotate_Bitmap()
             ' The form gets its own copy, so bmp can be released and the per-frame bitmaps are
             ' collected straight away.
             Me.BackgroundImage = New Bitmap(bmp)
@@ -87,9 +87,9 @@ Public Class Form1
     ''' 270 degrees width and height swap, so a 704x528 picture gives a 544x767 window.
     ''' </summary>
     Private Sub Resize_Form()
-        If Rotage_Frame = 90 Then
+        If Rotate_Frame = 90 Then
             Me.Size = New Size(Form_Height + Width_Margin, Form_Width + Height_Margin)
-        ElseIf Rotage_Frame = 270 Then
+        ElseIf Rotate_Frame = 270 Then
             Me.Size = New Size(Form_Height + Width_Margin, Form_Width + Height_Margin)
         Else
 
@@ -190,10 +190,10 @@ Public Class Form1
     ''' angle.
     ''' </summary>
     Private Sub RotateToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles RotateToolStripMenuItem.Click
-        If Rotage_Frame = 270 Then
-            Rotage_Frame = 0
+        If Rotate_Frame = 270 Then
+            Rotate_Frame = 0
         Else
-            Rotage_Frame += 90
+            Rotate_Frame += 90
         End If
         Resize_Form()
         CenterToScreen()

@@ -10,7 +10,7 @@ Public Class ViewTests
 
         For Each angle In {90, 180, 270, 0}
             form.RotateToolStripMenuItem.PerformClick()
-            Assert.Equal(angle, PrivateField(form, "Rotage_Frame"))
+            Assert.Equal(angle, PrivateField(form, "Rotate_Frame"))
             Assert.Equal(If(angle Mod 180 = 90, turned, upright), form.Size)
             If angle = 90 Then
                 Assert.True(WaitFor(Function() form.BackgroundImage.Size = New Size(528, 704)))
