@@ -108,20 +108,20 @@ Public Class Form1
         Dim MyScreen As Image = Me.BackgroundImage 'Contain All Frame
         MyScreen.Save(MyImage_File, Imaging.ImageFormat.Jpeg)
     End Sub
-    Private Sub PicBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseDown
+    Private Sub PictureBox2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseDown
         bMouseDwn = True
         ' This is where the first segment of the stroke begins.
         startX = e.X
         startY = e.Y
     End Sub
 
-    Private Sub PicBox1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseUp
+    Private Sub PictureBox2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseUp
         endX = e.X
         endY = e.Y
         PictureBox2.Refresh() ' force a re-paint of the image after updating
         bMouseDwn = False
     End Sub
-    Private Sub PicBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseMove
+    Private Sub PictureBox2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseMove
         ' draw a line from the (last) point clicked, to the current mouse position
         Dim blackPen As New Pen(Color.Black, Pen_Size)
         If bMouseDwn Then  ' only if the left mouse button is down
