@@ -123,13 +123,13 @@ Public Class Form1
     End Sub
     Private Sub PictureBox2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseMove
         ' draw a line from the (last) point clicked, to the current mouse position
-        Dim blackPen As New Pen(Color.Black, Pen_Size)
+        Dim strokePen As New Pen(Color.Black, Pen_Size)
         If bMouseDwn Then  ' only if the left mouse button is down
             ' Strokes are drawn straight into the image of PictureBox2, which covers the form and
             ' lets the video background show through.
             Using g As Graphics = Graphics.FromImage(PictureBox2.Image)
-                blackPen.Color = Pen_Color
-                g.DrawLine(blackPen, startX, startY, e.X, e.Y)
+                strokePen.Color = Pen_Color
+                g.DrawLine(strokePen, startX, startY, e.X, e.Y)
 
                 ' Our ending point will be the starting point of the next line
                 startX = e.X
@@ -138,7 +138,7 @@ Public Class Form1
 
             PictureBox2.Invalidate() ' force a re-paint of the modified image
         End If
-        blackPen.Dispose()
+        strokePen.Dispose()
     End Sub
     Private Sub Clear_Writing()
         PictureBox2.BackColor = Color.Transparent
