@@ -152,18 +152,18 @@ Public Class Form1
     ''' </summary>
     Private Sub StartToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles StartToolStripMenuItem.Click
         ' Get Webcam Picture
-        Dim videoDevice As New VideoCaptureDeviceForm()
-        If videoDevice.ShowDialog = Windows.Forms.DialogResult.OK Then
+        Dim videoDeviceForm As New VideoCaptureDeviceForm()
+        If videoDeviceForm.ShowDialog = Windows.Forms.DialogResult.OK Then
 
-            camera = videoDevice.VideoDevice
+            camera = videoDeviceForm.VideoDevice
             'Set Focuse and Zoom
             camera.SetCameraProperty(CameraControlProperty.Focus, FocusRange, CameraControlFlags.Manual)
             camera.SetCameraProperty(CameraControlProperty.Zoom, ZoomRange, CameraControlFlags.Manual)
             AddHandler camera.NewFrame, AddressOf Camera_NewFrame
             ' The window starts at 110% of the capture size. For example, a 640x480 capture gives
             ' 704x528, with Int dropping any fraction.
-            Form_Height = Int(videoDevice.CaptureSize.Height * ZoomX)
-            Form_Width = Int(videoDevice.CaptureSize.Width * ZoomX)
+            Form_Height = Int(videoDeviceForm.CaptureSize.Height * ZoomX)
+            Form_Width = Int(videoDeviceForm.CaptureSize.Width * ZoomX)
             Me.Size = New Size(Form_Width + Width_Margin, Form_Height + Height_Margin)
             Me.CenterToScreen()
             Check_Date()
@@ -214,17 +214,17 @@ Public Class Form1
     End Sub
     Private Sub Button1_Click(sender As Object, e As System.EventArgs) Handles Button1.Click
         ' Get Webcam Picture
-        Dim videoDevice As New VideoCaptureDeviceForm()
-        If videoDevice.ShowDialog = Windows.Forms.DialogResult.OK Then
+        Dim videoDeviceForm As New VideoCaptureDeviceForm()
+        If videoDeviceForm.ShowDialog = Windows.Forms.DialogResult.OK Then
 
-            camera = videoDevice.VideoDevice
+            camera = videoDeviceForm.VideoDevice
             'Set Focuse and Zoom
             camera.SetCameraProperty(CameraControlProperty.Focus, FocusRange, CameraControlFlags.None)
             camera.SetCameraProperty(CameraControlProperty.Zoom, ZoomRange, CameraControlFlags.Manual)
             camera.SetCameraProperty(CameraControlProperty.Iris, 0, CameraControlFlags.Manual)
             AddHandler camera.NewFrame, AddressOf Camera_NewFrame
-            Form_Height = videoDevice.CaptureSize.Height
-            Form_Width = videoDevice.CaptureSize.Width
+            Form_Height = videoDeviceForm.CaptureSize.Height
+            Form_Width = videoDeviceForm.CaptureSize.Width
             Me.Size = New Size(Form_Width + Width_Margin, Form_Height + Height_Margin)
 
             Me.CenterToScreen()
