@@ -46,7 +46,7 @@ Partial Class Form1
         Me.BlueToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.BlackToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ClearToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.SnapShortToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SnapShotToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AboutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.PictureBox2 = New System.Windows.Forms.PictureBox()
@@ -57,7 +57,7 @@ Partial Class Form1
         'MenuStrip1
         '
         Me.MenuStrip1.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.StartToolStripMenuItem, Me.AboutToolStripMenuItem, Me.FocusToolStripMenuItem2, Me.FocusToolStripMenuItem, Me.ZoomToolStripMenuItem, Me.ScreenSizeToolStripMenuItem, Me.RotateToolStripMenuItem, Me.PenSetingToolStripMenuItem, Me.PenColorToolStripMenuItem, Me.ClearToolStripMenuItem, Me.SnapShortToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.StartToolStripMenuItem, Me.AboutToolStripMenuItem, Me.FocusToolStripMenuItem2, Me.FocusToolStripMenuItem, Me.ZoomToolStripMenuItem, Me.ScreenSizeToolStripMenuItem, Me.RotateToolStripMenuItem, Me.PenSetingToolStripMenuItem, Me.PenColorToolStripMenuItem, Me.ClearToolStripMenuItem, Me.SnapShotToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(784, 25)
@@ -208,12 +208,12 @@ Partial Class Form1
         Me.ClearToolStripMenuItem.Text = "Clear"
         Me.ClearToolStripMenuItem.Visible = False
         '
-        'SnapShortToolStripMenuItem
+        'SnapShotToolStripMenuItem
         '
-        Me.SnapShortToolStripMenuItem.Name = "SnapShortToolStripMenuItem"
-        Me.SnapShortToolStripMenuItem.Size = New System.Drawing.Size(75, 21)
-        Me.SnapShortToolStripMenuItem.Text = "SnapShot"
-        Me.SnapShortToolStripMenuItem.Visible = False
+        Me.SnapShotToolStripMenuItem.Name = "SnapShotToolStripMenuItem"
+        Me.SnapShotToolStripMenuItem.Size = New System.Drawing.Size(75, 21)
+        Me.SnapShotToolStripMenuItem.Text = "SnapShot"
+        Me.SnapShotToolStripMenuItem.Visible = False
         '
         'AboutToolStripMenuItem
         '
@@ -287,7 +287,7 @@ Partial Class Form1
     Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DefaultToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FocusToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SnapShortToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SnapShotToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
 
 End Class

@@ -97,7 +97,7 @@ Public Class Form1
         End If
 
     End Sub
-    Private Sub TakeScreenShort()
+    Private Sub TakeSnapShot()
         If Not My.Computer.FileSystem.DirectoryExists(MyPicture_Path) Then My.Computer.FileSystem.CreateDirectory(MyPicture_Path)
 
         ' The name has a resolution of one second, so two snapshots taken in the same second get
@@ -177,7 +177,7 @@ Public Class Form1
             FocusToolStripMenuItem.Visible = True
             FocusToolStripMenuItem2.Visible = True
             ScreenSizeToolStripMenuItem.Visible = True
-            SnapShortToolStripMenuItem.Visible = True
+            SnapShotToolStripMenuItem.Visible = True
             ' The defaults are the picture size set above. The Default, x2, x4 and x6 sizes all
             ' start from these values.
             Form_Height_Default = Form_Height
@@ -350,8 +350,8 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub SnapShortToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SnapShortToolStripMenuItem.Click
-        Call TakeScreenShort()
+    Private Sub SnapShotToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SnapShotToolStripMenuItem.Click
+        Call TakeSnapShot()
         MessageBox.Show("Finished saving the screenshot. The file is located at " & MyPicture_Path, " Project Visualizer ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button2)
     End Sub
 

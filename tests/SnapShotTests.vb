@@ -7,7 +7,7 @@ Public Class SnapShotTests
         Dim form = StartedForm()
         Dim before = If(Directory.Exists(folder), Directory.GetFiles(folder), {})
 
-        Answer(AddressOf form.SnapShortToolStripMenuItem.PerformClick, Sub(message) message.Close())
+        Answer(AddressOf form.SnapShotToolStripMenuItem.PerformClick, Sub(message) message.Close())
 
         Dim made = Directory.GetFiles(folder).Except(before).Single()
         Try

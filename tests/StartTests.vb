@@ -11,7 +11,7 @@ Public Class StartTests
         Assert.False(form.StartToolStripMenuItem.Available)
         For Each item In {form.RotateToolStripMenuItem, form.PenSetingToolStripMenuItem, form.PenColorToolStripMenuItem,
                           form.ClearToolStripMenuItem, form.ZoomToolStripMenuItem, form.FocusToolStripMenuItem,
-                          form.FocusToolStripMenuItem2, form.ScreenSizeToolStripMenuItem, form.SnapShortToolStripMenuItem}
+                          form.FocusToolStripMenuItem2, form.ScreenSizeToolStripMenuItem, form.SnapShotToolStripMenuItem}
             Assert.True(item.Available, item.Text)
         Next
         Assert.True(WaitFor(Function() form.BackgroundImage IsNot Nothing))
