@@ -36,7 +36,7 @@ Partial Class Form1
         Me.X4ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.X6ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.RotateToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.PenSetingToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PenSizeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem()
@@ -57,7 +57,7 @@ Partial Class Form1
         'MenuStrip1
         '
         Me.MenuStrip1.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.StartToolStripMenuItem, Me.AboutToolStripMenuItem, Me.FocusToolStripMenuItem2, Me.FocusToolStripMenuItem, Me.ZoomToolStripMenuItem, Me.ScreenSizeToolStripMenuItem, Me.RotateToolStripMenuItem, Me.PenSetingToolStripMenuItem, Me.PenColorToolStripMenuItem, Me.ClearToolStripMenuItem, Me.SnapShotToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.StartToolStripMenuItem, Me.AboutToolStripMenuItem, Me.FocusToolStripMenuItem2, Me.FocusToolStripMenuItem, Me.ZoomToolStripMenuItem, Me.ScreenSizeToolStripMenuItem, Me.RotateToolStripMenuItem, Me.PenSizeToolStripMenuItem, Me.PenColorToolStripMenuItem, Me.ClearToolStripMenuItem, Me.SnapShotToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(784, 25)
@@ -143,13 +143,13 @@ Partial Class Form1
         Me.RotateToolStripMenuItem.Text = "Rotate"
         Me.RotateToolStripMenuItem.Visible = False
         '
-        'PenSetingToolStripMenuItem
+        'PenSizeToolStripMenuItem
         '
-        Me.PenSetingToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5})
-        Me.PenSetingToolStripMenuItem.Name = "PenSetingToolStripMenuItem"
-        Me.PenSetingToolStripMenuItem.Size = New System.Drawing.Size(68, 21)
-        Me.PenSetingToolStripMenuItem.Text = "Pen Size"
-        Me.PenSetingToolStripMenuItem.Visible = False
+        Me.PenSizeToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5})
+        Me.PenSizeToolStripMenuItem.Name = "PenSizeToolStripMenuItem"
+        Me.PenSizeToolStripMenuItem.Size = New System.Drawing.Size(68, 21)
+        Me.PenSizeToolStripMenuItem.Text = "Pen Size"
+        Me.PenSizeToolStripMenuItem.Visible = False
         '
         'ToolStripMenuItem2
         '
@@ -266,7 +266,7 @@ Partial Class Form1
     Friend WithEvents StartToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RotateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents PenSetingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PenSizeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem

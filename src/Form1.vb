@@ -170,7 +170,7 @@ Public Class Form1
             camera.Start()
             StartToolStripMenuItem.Visible = False
             RotateToolStripMenuItem.Visible = True
-            PenSetingToolStripMenuItem.Visible = True
+            PenSizeToolStripMenuItem.Visible = True
             PenColorToolStripMenuItem.Visible = True
             ClearToolStripMenuItem.Visible = True
             ZoomToolStripMenuItem.Visible = True

@@ -9,7 +9,7 @@ Public Class StartTests
         ' A 640x480 capture gives a 704x528 picture, plus 16 and 63 for the border and menu.
         Assert.Equal(New Size(720, 591), form.Size)
         Assert.False(form.StartToolStripMenuItem.Available)
-        For Each item In {form.RotateToolStripMenuItem, form.PenSetingToolStripMenuItem, form.PenColorToolStripMenuItem,
+        For Each item In {form.RotateToolStripMenuItem, form.PenSizeToolStripMenuItem, form.PenColorToolStripMenuItem,
                           form.ClearToolStripMenuItem, form.ZoomToolStripMenuItem, form.FocusToolStripMenuItem,
                           form.FocusToolStripMenuItem2, form.ScreenSizeToolStripMenuItem, form.SnapShotToolStripMenuItem}
             Assert.True(item.Available, item.Text)
