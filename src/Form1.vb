@@ -66,7 +66,7 @@ Public Class Form1
         If Frame_Count Mod 3 = 0 Then
             ' AForge reuses the frame bitmap after this handler returns, so a copy is taken before
             ' any other work.
-            bmp = New Bitmap(CType(eventArgs.Frame.Clone(), Bitmap))
+            bmp = New Bitmap(eventArgs.Frame)
             ' The frame is scaled before it is rotated. A 90 or 270 turn then gives a Form_Height
             ' x Form_Width image, which matches the swapped window that Resize_Form builds.
             bmp = New Bitmap(bmp, New Size(Form_Width, Form_Height))
@@ -105,8 +105,7 @@ Public Class Form1
         Dim MyImage_File As String = MyPicture_Path & DateTime.Now.ToString("yyyyMMddHHmmss") & ".jpg"
         ' Pen strokes live in PictureBox2's image, not in BackgroundImage, so only the camera
         ' picture is saved.
-        Dim MyScreen As Image = Me.BackgroundImage 'Contain All Frame
-        MyScreen.Save(MyImage_File, Imaging.ImageFormat.Jpeg)
+        Me.BackgroundImage.Save(MyImage_File, Imaging.ImageFormat.Jpeg)
     End Sub
     Private Sub PictureBox2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox2.MouseDown
         bMouseDwn = True
@@ -322,8 +321,8 @@ Public Class Form1
     ''' The size returns to the values saved when the camera was started.
     ''' </summary>
     Private Sub DefaultToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles DefaultToolStripMenuItem.Click
-        Form_Height = Int(Form_Height_Default)
-        Form_Width = Int(Form_Width_Default)
+        Form_Height = Form_Height_Default
+        Form_Width = Form_Width_Default
         Resize_Form()
     End Sub
 
