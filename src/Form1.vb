@@ -155,7 +155,7 @@ Public Class Form1
         If videoDeviceForm.ShowDialog = Windows.Forms.DialogResult.OK Then
 
             camera = videoDeviceForm.VideoDevice
-            'Set Focuse and Zoom
+            'Set Focus and Zoom
             camera.SetCameraProperty(CameraControlProperty.Focus, FocusRange, CameraControlFlags.Manual)
             camera.SetCameraProperty(CameraControlProperty.Zoom, ZoomRange, CameraControlFlags.Manual)
             AddHandler camera.NewFrame, AddressOf Camera_NewFrame
@@ -217,7 +217,7 @@ Public Class Form1
         If videoDeviceForm.ShowDialog = Windows.Forms.DialogResult.OK Then
 
             camera = videoDeviceForm.VideoDevice
-            'Set Focuse and Zoom
+            'Set Focus and Zoom
             camera.SetCameraProperty(CameraControlProperty.Focus, FocusRange, CameraControlFlags.None)
             camera.SetCameraProperty(CameraControlProperty.Zoom, ZoomRange, CameraControlFlags.Manual)
             camera.SetCameraProperty(CameraControlProperty.Iris, 0, CameraControlFlags.Manual)
